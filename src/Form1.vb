@@ -55,6 +55,7 @@ Public Class Form1
     Private Sub cls_Click(sender As Object, e As EventArgs) Handles cls.Click
         TextBox1.Enabled = False
         TextBox1.Text = ""
+        ebb.Visible = True
         fn.Text = "(None)"
         cls.Enabled = False
         CreateToolStripMenuItem.Enabled = True
@@ -139,8 +140,8 @@ Public Class Form1
     End Sub
     Private Sub jm(ByVal tbo)
         Try
-            Dim q As Short = tbo.Text.Length
-            Dim a As Short
+            Dim q As Integer = tbo.Text.Length
+            Dim a As Integer
             Dim b As String = ""
             Dim c As Char
             Dim psw = InputBox("set your password:")
@@ -153,7 +154,7 @@ Public Class Form1
             Dim pswa As Short = CType(psw, Short)
             For a = 0 To q - 1 'encrypt
                 c = CType(tbo.Text.Substring(a, 1), Char)
-                b = b & CType(Asc(c) Xor pswa, String)
+                b = b & CType(AscW(c) Xor pswa, String)
                 b = b & " "
             Next
             tbo.Text = b
@@ -185,9 +186,9 @@ Public Class Form1
     '-------unjiami-------->
     Private Sub unm(ByVal tbo)
         Try
-            Dim q As Short = tbo.Text.Length
+            Dim q As Integer = tbo.Text.Length
             Dim psw = InputBox("Enter your password:") 'get psw
-            Dim a As Short
+            Dim a As Integer
             Dim c As Char
             If psw = "" Then
                 Exit Sub
@@ -201,8 +202,8 @@ Public Class Form1
             pswa = tbo.Text.Trim 'trim
             Dim sStrs() As String = pswa.Split(New [Char]() {" "c}) 'split
             For a = 0 To sStrs.Length - 1
-                Dim d As Short = CType(sStrs(a), Short)
-                c = CType(Chr(d Xor pswc), Char)
+                Dim d As Integer = CType(sStrs(a), Integer)
+                c = CType(ChrW(d Xor pswc), Char)
                 b = b + CType(c, String)
             Next
             tbo.Text = b

@@ -15,7 +15,7 @@ Public Class Form1Tests
         IO.Directory.Delete(folder, True)
     End Sub
 
-    ' Runs the job; each dialog it opens gets the next answer typed in and OK pressed, or Cancel where the answer is Nothing.
+    ' Runs the job; each dialog it opens gets the next answer typed in and OK pressed, or Cancel where the answer is Nothing; OK alone once the answers run out.
     Private Sub Run(job As Action, ParamArray answers() As String)
         Dim pending As New Queue(Of String)(answers)
         Dim seen As New List(Of Form)
@@ -23,10 +23,10 @@ Public Class Form1Tests
         AddHandler timer.Tick,
             Sub()
                 For Each dialog As Form In Application.OpenForms
-                    If dialog Is form OrElse Not dialog.Visible OrElse seen.Contains(dialog) OrElse pending.Count = 0 Then Continue For
+                    If dialog Is form OrElse Not dialog.Visible OrElse seen.Contains(dialog) Then Continue For
                     seen.Add(dialog)
                     captions.Add(dialog.Text)
-                    Dim answer = pending.Dequeue()
+                    Dim answer = If(pending.Count = 0, "", pending.Dequeue())
                     If answer Is Nothing Then
                         CType(dialog.CancelButton, Button).PerformClick()
                     Else
@@ -146,6 +146,15 @@ Public Class Form1Tests
         Assert.Equal(CStr(AscW("m"c) Xor 10000), form.TextBox1.Text.Split(" "c)(0))
         Run(AddressOf form.UnlockYourFileToolStripMenuItem.PerformClick, "2334")
         Assert.Equal("meet me at noon", form.TextBox1.Text)
+        form.TextBox1.Text = "中文 가"
+        Run(AddressOf form.LockAndSAVEToolStripMenuItem.PerformClick, "42")
+        Run(AddressOf form.UnlockYourFileToolStripMenuItem.PerformClick, "42")
+        Assert.Equal("中文 가", form.TextBox1.Text)
+        form.TextBox1.Text = New String("z"c, 32768)
+        Run(AddressOf form.LockAndSAVEToolStripMenuItem.PerformClick, "42")
+        Run(AddressOf form.UnlockYourFileToolStripMenuItem.PerformClick, "42")
+        Assert.Equal(New String("z"c, 32768), form.TextBox1.Text)
+        Assert.DoesNotContain("error", captions)
     End Sub
 
     <Fact>
