@@ -138,18 +138,14 @@ Public Class Form1Tests
     <Fact>
     Public Sub UnlockGivesTextBack()
         Run(AddressOf form.CreateToolStripMenuItem.PerformClick, "secret")
-        form.TextBox1.Text = "meet me at noon"
+        form.TextBox1.Text = "meet me at noon 中文 가"
         Run(AddressOf form.LockAndSAVEToolStripMenuItem.PerformClick, "42")
         Run(AddressOf form.UnlockYourFileToolStripMenuItem.PerformClick, "42")
-        Assert.Equal("meet me at noon", form.TextBox1.Text)
+        Assert.Equal("meet me at noon 中文 가", form.TextBox1.Text)
         Run(AddressOf form.LockAndSAVEToolStripMenuItem.PerformClick, "2334")
         Assert.Equal(CStr(AscW("m"c) Xor 10000), form.TextBox1.Text.Split(" "c)(0))
         Run(AddressOf form.UnlockYourFileToolStripMenuItem.PerformClick, "2334")
-        Assert.Equal("meet me at noon", form.TextBox1.Text)
-        form.TextBox1.Text = "中文 가"
-        Run(AddressOf form.LockAndSAVEToolStripMenuItem.PerformClick, "42")
-        Run(AddressOf form.UnlockYourFileToolStripMenuItem.PerformClick, "42")
-        Assert.Equal("中文 가", form.TextBox1.Text)
+        Assert.Equal("meet me at noon 中文 가", form.TextBox1.Text)
         form.TextBox1.Text = New String("z"c, 32768)
         Run(AddressOf form.LockAndSAVEToolStripMenuItem.PerformClick, "42")
         Run(AddressOf form.UnlockYourFileToolStripMenuItem.PerformClick, "42")
