@@ -29,9 +29,9 @@ Partial Class Form1
         Me.SRFileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.OtherFileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.cls = New System.Windows.Forms.ToolStripMenuItem()
-        Me.Sav = New System.Windows.Forms.ToolStripMenuItem()
-        Me.Save1 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.LockAndSAVEToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.SaveToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.SaveASToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.LockYourFileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.UnlockYourFileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.EXITToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.EDITToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -42,7 +42,7 @@ Partial Class Form1
         Me.fn = New System.Windows.Forms.Label()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.TextBox1 = New System.Windows.Forms.RichTextBox()
-        Me.ebb = New System.Windows.Forms.Label()
+        Me.HintLabel = New System.Windows.Forms.Label()
         Me.Save = New System.Windows.Forms.SaveFileDialog()
         Me.FontDialog1 = New System.Windows.Forms.FontDialog()
         Me.MenuStrip1.SuspendLayout()
@@ -59,7 +59,7 @@ Partial Class Form1
         '
         'MENUToolStripMenuItem
         '
-        Me.MENUToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CreateToolStripMenuItem, Me.OPENAFILEToolStripMenuItem, Me.cls, Me.Sav, Me.Save1, Me.LockAndSAVEToolStripMenuItem, Me.UnlockYourFileToolStripMenuItem, Me.EXITToolStripMenuItem1})
+        Me.MENUToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CreateToolStripMenuItem, Me.OPENAFILEToolStripMenuItem, Me.cls, Me.SaveToolStripMenuItem, Me.SaveASToolStripMenuItem, Me.LockYourFileToolStripMenuItem, Me.UnlockYourFileToolStripMenuItem, Me.EXITToolStripMenuItem1})
         Me.MENUToolStripMenuItem.Name = "MENUToolStripMenuItem"
         Me.MENUToolStripMenuItem.Size = New System.Drawing.Size(58, 21)
         Me.MENUToolStripMenuItem.Text = "MENU"
@@ -96,26 +96,26 @@ Partial Class Form1
         Me.cls.Size = New System.Drawing.Size(170, 22)
         Me.cls.Text = "Close File"
         '
-        'Sav
+        'SaveToolStripMenuItem
         '
-        Me.Sav.Enabled = False
-        Me.Sav.Name = "Sav"
-        Me.Sav.Size = New System.Drawing.Size(170, 22)
-        Me.Sav.Text = "Save"
+        Me.SaveToolStripMenuItem.Enabled = False
+        Me.SaveToolStripMenuItem.Name = "SaveToolStripMenuItem"
+        Me.SaveToolStripMenuItem.Size = New System.Drawing.Size(170, 22)
+        Me.SaveToolStripMenuItem.Text = "Save"
         '
-        'Save1
+        'SaveASToolStripMenuItem
         '
-        Me.Save1.Enabled = False
-        Me.Save1.Name = "Save1"
-        Me.Save1.Size = New System.Drawing.Size(170, 22)
-        Me.Save1.Text = "Save AS"
+        Me.SaveASToolStripMenuItem.Enabled = False
+        Me.SaveASToolStripMenuItem.Name = "SaveASToolStripMenuItem"
+        Me.SaveASToolStripMenuItem.Size = New System.Drawing.Size(170, 22)
+        Me.SaveASToolStripMenuItem.Text = "Save AS"
         '
-        'LockAndSAVEToolStripMenuItem
+        'LockYourFileToolStripMenuItem
         '
-        Me.LockAndSAVEToolStripMenuItem.Enabled = False
-        Me.LockAndSAVEToolStripMenuItem.Name = "LockAndSAVEToolStripMenuItem"
-        Me.LockAndSAVEToolStripMenuItem.Size = New System.Drawing.Size(170, 22)
-        Me.LockAndSAVEToolStripMenuItem.Text = "Lock Your File"
+        Me.LockYourFileToolStripMenuItem.Enabled = False
+        Me.LockYourFileToolStripMenuItem.Name = "LockYourFileToolStripMenuItem"
+        Me.LockYourFileToolStripMenuItem.Size = New System.Drawing.Size(170, 22)
+        Me.LockYourFileToolStripMenuItem.Text = "Lock Your File"
         '
         'UnlockYourFileToolStripMenuItem
         '
@@ -186,15 +186,15 @@ Partial Class Form1
         Me.TextBox1.TabIndex = 5
         Me.TextBox1.Text = ""
         '
-        'ebb
+        'HintLabel
         '
-        Me.ebb.AutoSize = True
-        Me.ebb.Font = New System.Drawing.Font("宋体", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
-        Me.ebb.Location = New System.Drawing.Point(127, 160)
-        Me.ebb.Name = "ebb"
-        Me.ebb.Size = New System.Drawing.Size(197, 48)
-        Me.ebb.TabIndex = 6
-        Me.ebb.Text = "If you want to edit," & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Please Open or Create" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "a file." & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10)
+        Me.HintLabel.AutoSize = True
+        Me.HintLabel.Font = New System.Drawing.Font("宋体", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+        Me.HintLabel.Location = New System.Drawing.Point(127, 160)
+        Me.HintLabel.Name = "HintLabel"
+        Me.HintLabel.Size = New System.Drawing.Size(197, 48)
+        Me.HintLabel.TabIndex = 6
+        Me.HintLabel.Text = "If you want to edit," & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Please Open or Create" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "a file." & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10)
         '
         'Save
         '
@@ -214,7 +214,7 @@ Partial Class Form1
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(457, 377)
-        Me.Controls.Add(Me.ebb)
+        Me.Controls.Add(Me.HintLabel)
         Me.Controls.Add(Me.TextBox1)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.fn)
@@ -243,14 +243,14 @@ Partial Class Form1
     Friend WithEvents fn As System.Windows.Forms.Label
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents TextBox1 As System.Windows.Forms.RichTextBox
-    Friend WithEvents ebb As System.Windows.Forms.Label
+    Friend WithEvents HintLabel As System.Windows.Forms.Label
     Friend WithEvents cls As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Save1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveASToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Save As System.Windows.Forms.SaveFileDialog
-    Friend WithEvents Sav As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents EDITToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents FontDialog1 As System.Windows.Forms.FontDialog
-    Friend WithEvents LockAndSAVEToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LockYourFileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents UnlockYourFileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 
 End Class

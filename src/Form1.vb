@@ -22,14 +22,14 @@ Public Class Form1
             Dim ss = FileIO.FileSystem.ReadAllText(SRFile.FileName)
             TextBox1.Text = ss
             TextBox1.Enabled = True
-            ebb.Visible = False
+            HintLabel.Visible = False
             fn.Text = SRFile.FileName
             cls.Enabled = True
             CreateToolStripMenuItem.Enabled = False
             OPENAFILEToolStripMenuItem.Enabled = False
-            Save1.Enabled = True
-            Sav.Enabled = True
-            LockAndSAVEToolStripMenuItem.Enabled = True
+            SaveASToolStripMenuItem.Enabled = True
+            SaveToolStripMenuItem.Enabled = True
+            LockYourFileToolStripMenuItem.Enabled = True
             UnlockYourFileToolStripMenuItem.Enabled = True
         End If
     End Sub
@@ -40,14 +40,14 @@ Public Class Form1
             Dim ss = FileIO.FileSystem.ReadAllText(SRFile.FileName)
             TextBox1.Text = ss
             TextBox1.Enabled = True
-            ebb.Visible = False
+            HintLabel.Visible = False
             fn.Text = SRFile.FileName
             cls.Enabled = True
             CreateToolStripMenuItem.Enabled = False
             OPENAFILEToolStripMenuItem.Enabled = False
-            Save1.Enabled = True
-            Sav.Enabled = True
-            LockAndSAVEToolStripMenuItem.Enabled = True
+            SaveASToolStripMenuItem.Enabled = True
+            SaveToolStripMenuItem.Enabled = True
+            LockYourFileToolStripMenuItem.Enabled = True
             UnlockYourFileToolStripMenuItem.Enabled = True
         End If
     End Sub
@@ -55,14 +55,14 @@ Public Class Form1
     Private Sub cls_Click(sender As Object, e As EventArgs) Handles cls.Click
         TextBox1.Enabled = False
         TextBox1.Text = ""
-        ebb.Visible = True
+        HintLabel.Visible = True
         fn.Text = "(None)"
         cls.Enabled = False
         CreateToolStripMenuItem.Enabled = True
         OPENAFILEToolStripMenuItem.Enabled = True
-        Save1.Enabled = False
-        Sav.Enabled = False
-        LockAndSAVEToolStripMenuItem.Enabled = False
+        SaveASToolStripMenuItem.Enabled = False
+        SaveToolStripMenuItem.Enabled = False
+        LockYourFileToolStripMenuItem.Enabled = False
         UnlockYourFileToolStripMenuItem.Enabled = False
     End Sub
 
@@ -82,18 +82,18 @@ Public Class Form1
         Else
             TextBox1.Text = ""
             TextBox1.Enabled = True
-            ebb.Visible = False
+            HintLabel.Visible = False
             fn.Text = fn1
             cls.Enabled = True
             CreateToolStripMenuItem.Enabled = False
             OPENAFILEToolStripMenuItem.Enabled = False
-            Save1.Enabled = True
-            LockAndSAVEToolStripMenuItem.Enabled = True
+            SaveASToolStripMenuItem.Enabled = True
+            LockYourFileToolStripMenuItem.Enabled = True
             UnlockYourFileToolStripMenuItem.Enabled = True
         End If
     End Sub
 
-    Private Sub Save1_Click(sender As Object, e As EventArgs) Handles Save1.Click
+    Private Sub SaveASToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SaveASToolStripMenuItem.Click
         Save.Filter = "All File|*.*"
         Save.FileName = fn.Text
         If Save.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -102,7 +102,7 @@ Public Class Form1
         End If
     End Sub
 
-    Private Sub Sav_Click(sender As Object, e As EventArgs) Handles Sav.Click
+    Private Sub SaveToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SaveToolStripMenuItem.Click
         FileIO.FileSystem.WriteAllText(fn.Text, TextBox1.Text, False)
     End Sub
     Dim fontset As String
@@ -135,7 +135,7 @@ Public Class Form1
         End If
     End Sub
     '---------->jiami_begin
-    Private Sub LockAndSAVEToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LockAndSAVEToolStripMenuItem.Click
+    Private Sub LockYourFileToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LockYourFileToolStripMenuItem.Click
         jm(TextBox1)
     End Sub
     Private Sub jm(ByVal tbo)

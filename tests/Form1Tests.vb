@@ -56,9 +56,9 @@ Public Class Form1Tests
     Public Sub StartShowsEmptyDisabledEditor()
         Assert.Equal("FAKEEDITOR", form.Text)
         Assert.False(form.TextBox1.Enabled)
-        Assert.True(form.ebb.Visible)
+        Assert.True(form.HintLabel.Visible)
         Assert.Equal("(None)", form.fn.Text)
-        Assert.False(form.cls.Enabled Or form.Sav.Enabled Or form.Save1.Enabled Or form.LockAndSAVEToolStripMenuItem.Enabled Or form.UnlockYourFileToolStripMenuItem.Enabled)
+        Assert.False(form.cls.Enabled Or form.SaveToolStripMenuItem.Enabled Or form.SaveASToolStripMenuItem.Enabled Or form.LockYourFileToolStripMenuItem.Enabled Or form.UnlockYourFileToolStripMenuItem.Enabled)
     End Sub
 
     <Fact>
@@ -68,10 +68,10 @@ Public Class Form1Tests
         Assert.Equal("(None)", form.fn.Text)
         Run(AddressOf form.CreateToolStripMenuItem.PerformClick, "notes.txt")
         Assert.True(form.TextBox1.Enabled)
-        Assert.False(form.ebb.Visible)
+        Assert.False(form.HintLabel.Visible)
         Assert.Equal("", form.TextBox1.Text)
         Assert.Equal("notes.txt", form.fn.Text)
-        Assert.True(form.Save1.Enabled And form.LockAndSAVEToolStripMenuItem.Enabled And form.UnlockYourFileToolStripMenuItem.Enabled)
+        Assert.True(form.SaveASToolStripMenuItem.Enabled And form.LockYourFileToolStripMenuItem.Enabled And form.UnlockYourFileToolStripMenuItem.Enabled)
         Assert.False(form.CreateToolStripMenuItem.Enabled Or form.OPENAFILEToolStripMenuItem.Enabled)
     End Sub
 
@@ -85,7 +85,7 @@ Public Class Form1Tests
         Assert.Equal(filter, form.SRFile.Filter)
         Assert.Equal("first" & vbLf & "second", form.TextBox1.Text)
         Assert.Equal(path, form.fn.Text)
-        Assert.True(form.Sav.Enabled)
+        Assert.True(form.SaveToolStripMenuItem.Enabled)
     End Sub
 
     Private Function OpenNewFile() As String
@@ -99,7 +99,7 @@ Public Class Form1Tests
     Public Sub SaveWritesOpenFile()
         Dim path = OpenNewFile()
         form.TextBox1.Text = "new text"
-        Run(AddressOf form.Sav.PerformClick)
+        Run(AddressOf form.SaveToolStripMenuItem.PerformClick)
         Assert.Equal("new text", IO.File.ReadAllText(path))
     End Sub
 
@@ -108,7 +108,7 @@ Public Class Form1Tests
         Dim path = IO.Path.Combine(folder, "copy.txt")
         Run(AddressOf form.CreateToolStripMenuItem.PerformClick, "draft")
         form.TextBox1.Text = "saved as"
-        Run(AddressOf form.Save1.PerformClick, path)
+        Run(AddressOf form.SaveASToolStripMenuItem.PerformClick, path)
         Assert.Equal("saved as", IO.File.ReadAllText(path))
         Assert.Equal(path, form.fn.Text)
     End Sub
@@ -121,16 +121,16 @@ Public Class Form1Tests
         Assert.Equal("", form.TextBox1.Text)
         Assert.Equal("(None)", form.fn.Text)
         Assert.True(form.CreateToolStripMenuItem.Enabled And form.OPENAFILEToolStripMenuItem.Enabled)
-        Assert.False(form.cls.Enabled Or form.Sav.Enabled Or form.Save1.Enabled Or form.LockAndSAVEToolStripMenuItem.Enabled Or form.UnlockYourFileToolStripMenuItem.Enabled)
+        Assert.False(form.cls.Enabled Or form.SaveToolStripMenuItem.Enabled Or form.SaveASToolStripMenuItem.Enabled Or form.LockYourFileToolStripMenuItem.Enabled Or form.UnlockYourFileToolStripMenuItem.Enabled)
     End Sub
 
     <Fact>
     Public Sub LockGivesXorCodesAndRefusesNonNumericPassword()
         Run(AddressOf form.CreateToolStripMenuItem.PerformClick, "secret")
         form.TextBox1.Text = "hi"
-        Run(AddressOf form.LockAndSAVEToolStripMenuItem.PerformClick, "7")
+        Run(AddressOf form.LockYourFileToolStripMenuItem.PerformClick, "7")
         Assert.Equal("111 110 ", form.TextBox1.Text)
-        Run(AddressOf form.LockAndSAVEToolStripMenuItem.PerformClick, "seven", "")
+        Run(AddressOf form.LockYourFileToolStripMenuItem.PerformClick, "seven", "")
         Assert.Equal("error", captions.Last())
         Assert.Equal("111 110 ", form.TextBox1.Text)
     End Sub
@@ -139,15 +139,15 @@ Public Class Form1Tests
     Public Sub UnlockGivesTextBack()
         Run(AddressOf form.CreateToolStripMenuItem.PerformClick, "secret")
         form.TextBox1.Text = "meet me at noon 中文 가"
-        Run(AddressOf form.LockAndSAVEToolStripMenuItem.PerformClick, "42")
+        Run(AddressOf form.LockYourFileToolStripMenuItem.PerformClick, "42")
         Run(AddressOf form.UnlockYourFileToolStripMenuItem.PerformClick, "42")
         Assert.Equal("meet me at noon 中文 가", form.TextBox1.Text)
-        Run(AddressOf form.LockAndSAVEToolStripMenuItem.PerformClick, "2334")
+        Run(AddressOf form.LockYourFileToolStripMenuItem.PerformClick, "2334")
         Assert.Equal(CStr(AscW("m"c) Xor 10000), form.TextBox1.Text.Split(" "c)(0))
         Run(AddressOf form.UnlockYourFileToolStripMenuItem.PerformClick, "2334")
         Assert.Equal("meet me at noon 中文 가", form.TextBox1.Text)
         form.TextBox1.Text = New String("z"c, 32768)
-        Run(AddressOf form.LockAndSAVEToolStripMenuItem.PerformClick, "42")
+        Run(AddressOf form.LockYourFileToolStripMenuItem.PerformClick, "42")
         Run(AddressOf form.UnlockYourFileToolStripMenuItem.PerformClick, "42")
         Assert.Equal(New String("z"c, 32768), form.TextBox1.Text)
         Assert.DoesNotContain("error", captions)
