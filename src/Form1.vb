@@ -10,8 +10,7 @@ Public Class Form1
     End Sub
 
     Private Sub EXITToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles EXITToolStripMenuItem1.Click
-        Dim errlll = MsgBox("Are you sure to exit?", MsgBoxStyle.Question + vbOKCancel, "CANCEL")
-        If errlll = vbOK Then
+        If MsgBox("Are you sure to exit?", MsgBoxStyle.Question + vbOKCancel, "CANCEL") = vbOK Then
             End
         End If
     End Sub
@@ -19,8 +18,7 @@ Public Class Form1
     Private Sub SRFileToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SRFileToolStripMenuItem.Click
         SRFile.Filter = "SRFile|*.srf|Batch File|*.bat"
         If SRFile.ShowDialog = Windows.Forms.DialogResult.OK Then
-            Dim ss = FileIO.FileSystem.ReadAllText(SRFile.FileName)
-            TextBox1.Text = ss
+            TextBox1.Text = FileIO.FileSystem.ReadAllText(SRFile.FileName)
             TextBox1.Enabled = True
             HintLabel.Visible = False
             fn.Text = SRFile.FileName
@@ -37,8 +35,7 @@ Public Class Form1
     Private Sub OtherFileToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OtherFileToolStripMenuItem.Click
         SRFile.Filter = "All Files|*.*"
         If SRFile.ShowDialog = Windows.Forms.DialogResult.OK Then
-            Dim ss = FileIO.FileSystem.ReadAllText(SRFile.FileName)
-            TextBox1.Text = ss
+            TextBox1.Text = FileIO.FileSystem.ReadAllText(SRFile.FileName)
             TextBox1.Enabled = True
             HintLabel.Visible = False
             fn.Text = SRFile.FileName
@@ -67,8 +64,7 @@ Public Class Form1
     End Sub
 
     Private Sub Form1_FormClosing1(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        Dim cancela = MsgBox("Are you sure to exit?", MsgBoxStyle.Question + vbOKCancel, "CANCEL")
-        If cancela = vbOK Then
+        If MsgBox("Are you sure to exit?", MsgBoxStyle.Question + vbOKCancel, "CANCEL") = vbOK Then
             End
         Else
             e.Cancel = True
