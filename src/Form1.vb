@@ -147,10 +147,10 @@ Public Class Form1
             If psw = "2334" Then
                 psw = "10000"
             End If
-            Dim pswa As Short = CType(psw, Short)
+            Dim key As Short = CType(psw, Short)
             For a = 0 To q - 1 'encrypt
                 c = CType(tbo.Text.Substring(a, 1), Char)
-                b = b & CType(AscW(c) Xor pswa, String)
+                b = b & (AscW(c) Xor key)
                 b = b & " "
             Next
             tbo.Text = b
@@ -182,25 +182,22 @@ Public Class Form1
     '-------unjiami-------->
     Private Sub unm(ByVal tbo)
         Try
-            Dim q As Integer = tbo.Text.Length
             Dim psw = InputBox("Enter your password:") 'get psw
             Dim a As Integer
             Dim c As Char
             If psw = "" Then
                 Exit Sub
             End If
-            Dim pswa As String
             Dim b As String = ""
             If psw = "2334" Then
                 psw = "10000"
             End If
-            Dim pswc As Short = CType(psw, Short) 'conv to short
-            pswa = tbo.Text.Trim 'trim
-            Dim sStrs() As String = pswa.Split(New [Char]() {" "c}) 'split
+            Dim key As Short = CType(psw, Short) 'conv to short
+            Dim sStrs() As String = tbo.Text.Trim.Split(New [Char]() {" "c}) 'trim, split
             For a = 0 To sStrs.Length - 1
                 Dim d As Integer = CType(sStrs(a), Integer)
-                c = CType(ChrW(d Xor pswc), Char)
-                b = b + CType(c, String)
+                c = ChrW(d Xor key)
+                b = b + c
             Next
             tbo.Text = b
             tbo.Select(0, 0) 'unsel
